@@ -160,24 +160,35 @@ Public Class Form1
     End Sub
 
     Private Sub MnuDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuDelete.Click
-        File.Delete(stripExtraSlash(TreeView1.SelectedNode.FullPath)) 'Delete the File
-        TreeView1.SelectedNode.Remove() 'Remove it from the TreeView
+        Try
+            File.Delete(stripExtraSlash(TreeView1.SelectedNode.FullPath)) 'Delete the File
+            TreeView1.SelectedNode.Remove() 'Remove it from the TreeView
+        Catch err As Exception
+            MsgBox(err.ToString) 'Display any errors
+        End Try
     End Sub
 
     Private Sub mnuPaste_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPaste.Click
-        ' The copy runs before a cut source is deleted, so a failed copy leaves the original in
-        ' place; True overwrites a same-named file in the target folder.
-        File.Copy(pathName, stripExtraSlash(TreeView1.SelectedNode.FullPath) & "\" & fileName, True) 'Copy
-        Dim fileNode As New TreeNode() 'Add a node
-        fileNode.Text = fileName 'Set filename
-        fileNode.ImageIndex = icoFile 'Set icon image
-        fileNode.SelectedImageIndex = icoFile
-        TreeView1.SelectedNode.Nodes.Add(fileNode) 'add it to the treeview
+        Try
+            ' The copy runs before a cut source is deleted, so a failed copy leaves the original in
+            ' place; True overwrites a same-named file in the target folder, but a file is never
+            ' copied onto itself, as that would empty it.
+            If stripExtraSlash(TreeView1.SelectedNode.FullPath) & "\" & fileName = pathName Then Throw New IOException(pathName & " is already in this folder")
+            File.Copy(pathName, stripExtraSlash(TreeView1.SelectedNode.FullPath) & "\" & fileName, True) 'Copy
+            Dim fileNode As New TreeNode() 'Add a node
+            fileNode.Text = fileName 'Set filename
+            fileNode.ImageIndex = icoFile 'Set icon image
+            fileNode.SelectedImageIndex = icoFile
+            ' An overwritten file has its node already.
+            If Not TreeView1.SelectedNode.Nodes.Cast(Of TreeNode)().Any(Function(n) n.Text = fileName) Then TreeView1.SelectedNode.Nodes.Add(fileNode) 'add it to the treeview
 
-        'Is it a copy (or cut)?
-        If Not copy Then File.Delete(pathName) 'Delete the file
-        ' This allows one paste per Copy or Cut.
-        mnuPaste.Enabled = False 'Disable the paste option
+            'Is it a copy (or cut)?
+            If Not copy Then File.Delete(pathName) 'Delete the file
+            ' This allows one paste per Copy or Cut; a failed paste leaves it on.
+            mnuPaste.Enabled = False 'Disable the paste option
+        Catch err As Exception
+            MsgBox(err.ToString) 'Display any errors
+        End Try
     End Sub
 
     Private Sub MenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem3.Click

@@ -11,9 +11,9 @@ Public Class Form2
     End Sub
 
     ''' <summary>
-    ''' Hides rather than closes; Form1 makes a new Form2 on every About click.
+    ''' Closes, and so disposes, this box; Form1 makes a new Form2 on every About click.
     ''' </summary>
     Private Sub MenuItem1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem1.Click
-        Me.Hide()
+        Me.Close()
     End Sub
 End Class

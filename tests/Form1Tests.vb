@@ -28,6 +28,22 @@ Public Class Form1Tests
         Return node
     End Function
 
+    ' Clicks item while a timer closes the modal box that the click shows; says whether one was shown.
+    Function ClickPastBox(ByVal item As MenuItem) As Boolean
+        Dim shown As Boolean = False
+        Using t As New Timer With {.Interval = 50}
+            AddHandler t.Tick, Sub()
+                                   For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToArray()
+                                       shown = True
+                                       box.Close()
+                                   Next
+                               End Sub
+            t.Start()
+            item.PerformClick()
+        End Using
+        Return shown
+    End Function
+
     Function Texts(ByVal node As TreeNode) As String()
         Return node.Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text).ToArray()
     End Function
@@ -57,6 +73,11 @@ Public Class Form1Tests
         Assert.True(File.Exists(Path.Combine(dir, "src", "a.txt")))
         Assert.Equal({"a.txt"}, Texts(dst))
         Assert.False(f.mnuPaste.Enabled)
+        f.TreeView1.SelectedNode = Open("src", "a.txt")
+        f.mnuCopy.PerformClick()
+        f.TreeView1.SelectedNode = Open("src")
+        Assert.True(ClickPastBox(f.mnuPaste)) 'onto itself
+        Assert.Equal("a", File.ReadAllText(Path.Combine(dir, "src", "a.txt")))
     End Sub
 
     <Fact>
@@ -75,6 +96,9 @@ Public Class Form1Tests
     <Fact>
     Sub DeleteRemovesFileAndNode()
         Dim src As TreeNode = Open("src")
+        f.TreeView1.SelectedNode = src
+        Assert.True(ClickPastBox(f.MnuDelete)) 'a folder
+        Assert.True(Directory.Exists(Path.Combine(dir, "src")))
         f.TreeView1.SelectedNode = src.Nodes(0)
         f.MnuDelete.PerformClick()
         Assert.False(File.Exists(Path.Combine(dir, "src", "a.txt")))
@@ -82,7 +106,7 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Sub AboutShowsForm2AndCloseHidesIt()
+    Sub AboutShowsForm2AndCloseClosesIt()
         f.MenuItem3.PerformClick()
         Dim about As FileExplorer.Form2 = Application.OpenForms.OfType(Of FileExplorer.Form2)().Last()
         Assert.True(about.Visible)
