@@ -173,8 +173,9 @@ Public Class Form1
             ' The copy runs before a cut source is deleted, so a failed copy leaves the original in
             ' place; True overwrites a same-named file in the target folder, but a file is never
             ' copied onto itself, as that would empty it.
-            If stripExtraSlash(TreeView1.SelectedNode.FullPath) & "\" & fileName = pathName Then Throw New IOException(pathName & " is already in this folder")
-            File.Copy(pathName, stripExtraSlash(TreeView1.SelectedNode.FullPath) & "\" & fileName, True) 'Copy
+            Dim target As String = stripExtraSlash(TreeView1.SelectedNode.FullPath) & "\" & fileName
+            If target = pathName Then Throw New IOException(pathName & " is already in this folder")
+            File.Copy(pathName, target, True) 'Copy
             Dim fileNode As New TreeNode() 'Add a node
             fileNode.Text = fileName 'Set filename
             fileNode.ImageIndex = icoFile 'Set icon image
