@@ -3,10 +3,8 @@ Public Class Form1
     'Three constants
     ' used for setting the
     ' image shown in the TreeView
+    ' These are indexes into ImageList1, so they must follow the order its three images are added.
     Const icoOpen As Integer = 0
-    ''' <summary>
-    ''' These are indexes into ImageList1, so they must follow the order its three images are added.
-    ''' </summary>
     Const icoClose As Integer = 1
     Const icoFile As Integer = 2
 
